@@ -47,124 +47,130 @@ Public Class PointExtract
         Dim workbook As Object
         Dim Worksheet As Object
 
-        Excel = CreateObject("Excel.Application")
-        workbook = Excel.Workbooks.Add
-        '----------------------------------------------------------------------------------
-        appoggio = TextBoxLayer.Text
-        Worksheet = workbook.Worksheets(1)
+        Try
+            Excel = CreateObject("Excel.Application")
+            workbook = Excel.Workbooks.Add
+            '----------------------------------------------------------------------------------
+            appoggio = TextBoxLayer.Text
+            Worksheet = workbook.Worksheets(1)
 
 
-        MsgBox("inizio lettura")
+            MsgBox("inizio lettura")
 
-        If TextBoxVett.Text = "P" Then
+            If TextBoxVett.Text = "P" Then
 
-            While Not MyStreamReader.EndOfStream
+                While Not MyStreamReader.EndOfStream
 
-                valore = MyStreamReader.ReadLine
+                    valore = MyStreamReader.ReadLine
 
 
-                If valore = "POINT" Then
-                    ' Eight reads after the entity name land on the layer name in the fixed line
-                    ' layout this reader expects. The match with the layer is exact and
-                    ' case-sensitive. Lines skipped here are not checked again for a new entity
-                    ' name.
-                    For iRic1 = 0 To 7
-                        valore = MyStreamReader.ReadLine
-                    Next
-                    If valore = appoggio Then
-                        ' Four more reads reach the X value. Y and Z then follow two lines apart,
-                        ' each after its group code line.
-                        For iRic2 = 0 To 3
+                    If valore = "POINT" Then
+                        ' Eight reads after the entity name land on the layer name in the fixed line
+                        ' layout this reader expects. The match with the layer is exact and
+                        ' case-sensitive. Lines skipped here are not checked again for a new entity
+                        ' name.
+                        For iRic1 = 0 To 7
                             valore = MyStreamReader.ReadLine
                         Next
-                        ' Turns the decimal point into a comma before writing, so "12.5" becomes
-                        ' "12,5".
-                        valore = Replace(valore, ".", ",")
+                        If valore = appoggio Then
+                            ' Four more reads reach the X value. Y and Z then follow two lines apart,
+                            ' each after its group code line.
+                            For iRic2 = 0 To 3
+                                valore = MyStreamReader.ReadLine
+                            Next
+                            ' Turns the decimal point into a comma before writing, so "12.5" becomes
+                            ' "12,5".
+                            valore = Replace(valore, ".", ",")
 
-                        'scrive suo file excel
-                        '----------------------------------------------------------------------------------
-                        Worksheet.Range("A" & i).Value = valore
+                            'scrive suo file excel
+                            '----------------------------------------------------------------------------------
+                            Worksheet.Range("A" & i).Value = valore
 
-                        valore = MyStreamReader.ReadLine
-                        valore = MyStreamReader.ReadLine
+                            valore = MyStreamReader.ReadLine
+                            valore = MyStreamReader.ReadLine
 
-                        valore = Replace(valore, ".", ",")
+                            valore = Replace(valore, ".", ",")
 
-                        Worksheet.Range("B" & i).Value = valore
+                            Worksheet.Range("B" & i).Value = valore
 
-                        valore = MyStreamReader.ReadLine
-                        valore = MyStreamReader.ReadLine
+                            valore = MyStreamReader.ReadLine
+                            valore = MyStreamReader.ReadLine
 
-                        valore = Replace(valore, ".", ",")
+                            valore = Replace(valore, ".", ",")
 
-                        Worksheet.Range("C" & i).Value = valore
-                        '----------------------------------------------------------------------------------
-                        i = i + 1
+                            Worksheet.Range("C" & i).Value = valore
+                            '----------------------------------------------------------------------------------
+                            i = i + 1
+                        End If
                     End If
-                End If
 
-            End While
-        End If
+                End While
+            End If
 
-        If TextBoxVett.Text = "T" Then
+            If TextBoxVett.Text = "T" Then
 
-            While Not MyStreamReader.EndOfStream
+                While Not MyStreamReader.EndOfStream
 
-                valore = MyStreamReader.ReadLine
+                    valore = MyStreamReader.ReadLine
 
 
-                If valore = "TEXT" Then
-                    For iRic1 = 0 To 7
-                        valore = MyStreamReader.ReadLine
-                    Next
-                    If valore = appoggio Then
-                        For iRic2 = 0 To 3
+                    If valore = "TEXT" Then
+                        For iRic1 = 0 To 7
                             valore = MyStreamReader.ReadLine
                         Next
-                        valore = Replace(valore, ".", ",")
+                        If valore = appoggio Then
+                            For iRic2 = 0 To 3
+                                valore = MyStreamReader.ReadLine
+                            Next
+                            valore = Replace(valore, ".", ",")
 
-                        'scrive suo file excel
-                        '----------------------------------------------------------------------------------
-                        Worksheet.Range("A" & i).Value = valore
+                            'scrive suo file excel
+                            '----------------------------------------------------------------------------------
+                            Worksheet.Range("A" & i).Value = valore
 
-                        valore = MyStreamReader.ReadLine
-                        valore = MyStreamReader.ReadLine
+                            valore = MyStreamReader.ReadLine
+                            valore = MyStreamReader.ReadLine
 
-                        valore = Replace(valore, ".", ",")
+                            valore = Replace(valore, ".", ",")
 
-                        Worksheet.Range("B" & i).Value = valore
+                            Worksheet.Range("B" & i).Value = valore
 
-                        valore = MyStreamReader.ReadLine
-                        valore = MyStreamReader.ReadLine
+                            valore = MyStreamReader.ReadLine
+                            valore = MyStreamReader.ReadLine
 
-                        valore = Replace(valore, ".", ",")
+                            valore = Replace(valore, ".", ",")
 
-                        Worksheet.Range("C" & i).Value = valore
-                        ' Four reads past Z, the last one holds the label text. It goes to column
-                        ' D without the comma replacement, so dots in the label stay as they are.
-                        valore = MyStreamReader.ReadLine
-                        valore = MyStreamReader.ReadLine
+                            Worksheet.Range("C" & i).Value = valore
+                            ' Four reads past Z, the last one holds the label text. It goes to column
+                            ' D without the comma replacement, so dots in the label stay as they are.
+                            valore = MyStreamReader.ReadLine
+                            valore = MyStreamReader.ReadLine
 
-                        valore = MyStreamReader.ReadLine
-                        valore = MyStreamReader.ReadLine
+                            valore = MyStreamReader.ReadLine
+                            valore = MyStreamReader.ReadLine
 
-                        Worksheet.Range("D" & i).Value = valore
-                        '----------------------------------------------------------------------------------
-                        i = i + 1
+                            Worksheet.Range("D" & i).Value = valore
+                            '----------------------------------------------------------------------------------
+                            i = i + 1
+                        End If
                     End If
-                End If
 
-            End While
-        End If
+                End While
+            End If
 
 
-        MsgBox("Fine Elaborazione")
+            MsgBox("Fine Elaborazione")
 
-        MyStreamReader.Close()
-        ' The workbook is saved next to the program with ".xlsx" appended.
-        workbook.SaveAs(Application.StartupPath & "\" & TextBoxScrittura.Text & ".xlsx")
-        Excel.Quit()
-        Me.Close()
+            ' The workbook is saved next to the program with ".xlsx" appended, replacing one of the
+            ' same name without the prompt that the hidden Excel would show.
+            Excel.DisplayAlerts = False
+            workbook.SaveAs(Application.StartupPath & "\" & TextBoxScrittura.Text & ".xlsx")
+            Me.Close()
+        Finally
+            ' The reader is closed and Excel quits on an error too.
+            MyStreamReader.Close()
+            If Excel IsNot Nothing Then Excel.Quit()
+        End Try
     End Sub
 
     Private Sub BtnHelp_Click(sender As Object, e As EventArgs) Handles BtnHelp.Click

@@ -5,22 +5,33 @@ Imports ClosedXML.Excel
 
 Namespace Global.Excel
     Public Class Application
-        Public ReadOnly Property Workbooks As New Workbooks
+        Public ReadOnly Property Workbooks As New Workbooks(Me)
+
+        ' True, as in Excel, until the caller turns it off.
+        Public Property DisplayAlerts As Boolean = True
 
         Public Sub Quit()
         End Sub
     End Class
 
     Public Class Workbooks
+        Private ReadOnly excel As Application
+
+        Public Sub New(excel As Application)
+            Me.excel = excel
+        End Sub
+
         Public Function Add() As Workbook
-            Return New Workbook()
+            Return New Workbook(excel)
         End Function
     End Class
 
     Public Class Workbook
+        Private ReadOnly excel As Application
         Private ReadOnly book As New XLWorkbook()
 
-        Public Sub New()
+        Public Sub New(excel As Application)
+            Me.excel = excel
             book.AddWorksheet("Foglio1")
         End Sub
 
@@ -28,7 +39,10 @@ Namespace Global.Excel
             Return New Worksheet(book.Worksheet(index))
         End Function
 
+        ' With alerts on, Excel asks before it replaces a file; the hidden application's question
+        ' goes unanswered, which counts as No, and SaveAs fails.
         Public Sub SaveAs(path As String)
+            If excel.DisplayAlerts AndAlso IO.File.Exists(path) Then Throw New IO.IOException("Not replaced: " & path)
             book.SaveAs(path)
         End Sub
     End Class

@@ -81,6 +81,8 @@ Public Class PointExtractTests
 
     <Fact>
     Public Sub TextsOfTheLayerKeepTheirLabelInColumnD()
+        ' The output of an earlier run under the same name is replaced.
+        File.WriteAllText(Path.Combine(Application.StartupPath, "test_out.xlsx"), "")
         Dim rows = Extract(Entity("POINT", "QUOTE", "1.0", "2.0", "3.0") &
                            Entity("TEXT", "QUOTE", "12.5", "7.25", "0.5", "P1.a"), "QUOTE", "T")
         Assert.Equal({New String() {"12,5", "7,25", "0,5", "P1.a"}}, rows)

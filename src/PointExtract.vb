@@ -1,7 +1,7 @@
 Imports System.IO
 
 Public Class PointExtract
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles BtnElabora.Click
+    Private Sub BtnElabora_Click(sender As Object, e As EventArgs) Handles BtnElabora.Click
         Dim xMySourceFile As String
         Dim MyStreamReader As StreamReader
         Dim valore, appoggio, riga As String

@@ -4,7 +4,7 @@ Public Class PointExtract
     Private Sub BtnElabora_Click(sender As Object, e As EventArgs) Handles BtnElabora.Click
         Dim xMySourceFile As String
         Dim MyStreamReader As StreamReader
-        Dim valore, appoggio, riga As String
+        Dim valore, appoggio As String
         Dim i, iRic1, iRic2 As Integer
 
         If TextBoxLettura.Text = "" Then
